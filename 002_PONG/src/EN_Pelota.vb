@@ -1,0 +1,15 @@
+Public Class EN_Pelota
+
+    Public Property gRadio() As Integer
+    ''' <summary>
+    ''' Position is the ball's centre; drawing offsets it by gRadio.
+    ''' </summary>
+    Public Property gPosX() As Integer
+    Public Property gPosY() As Integer
+    Public Property gPosAntX() As Integer
+    Public Property gPosAntY() As Integer
+    Public Property gVelocidad() As Integer
+    Public Property gVelocidadX() As Integer
+    Public Property gVelocidadY() As Integer
+
+End Class
