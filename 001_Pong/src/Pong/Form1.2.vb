@@ -1,7 +1,7 @@
 Imports System.Threading
 
 Namespace PONG
-Public Class Form1
+Partial Public Class Form1
     Sub KeyIS()
         Thread.Sleep(50)
         Dim Up As New KeyBoardState(Keys.Up)

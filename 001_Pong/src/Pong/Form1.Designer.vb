@@ -29,6 +29,8 @@ Partial Class Form1
     Friend WithEvents Btime As System.Windows.Forms.Label
     Friend WithEvents PTime As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents PLAYER1 As System.Windows.Forms.Button
+    Friend WithEvents PLAYER2 As System.Windows.Forms.Button
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -48,6 +50,8 @@ Partial Class Form1
         Me.Btime = New System.Windows.Forms.Label
         Me.PTime = New System.Windows.Forms.Label
         Me.Label3 = New System.Windows.Forms.Label
+        Me.PLAYER1 = New System.Windows.Forms.Button
+        Me.PLAYER2 = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
         'ball
@@ -170,10 +174,26 @@ Partial Class Form1
         Me.Label3.TabIndex = 12
         Me.Label3.Text = "Pong By Dana Whitfield"
         '
+        'PLAYER1
+        '
+        Me.PLAYER1.Location = New System.Drawing.Point(16, 90)
+        Me.PLAYER1.Name = "PLAYER1"
+        Me.PLAYER1.Size = New System.Drawing.Size(8, 70)
+        Me.PLAYER1.TabIndex = 13
+        '
+        'PLAYER2
+        '
+        Me.PLAYER2.Location = New System.Drawing.Point(790, 90)
+        Me.PLAYER2.Name = "PLAYER2"
+        Me.PLAYER2.Size = New System.Drawing.Size(8, 70)
+        Me.PLAYER2.TabIndex = 14
+        '
         'Form1
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.ClientSize = New System.Drawing.Size(434, 336)
+        Me.Controls.Add(Me.PLAYER2)
+        Me.Controls.Add(Me.PLAYER1)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.PTime)
         Me.Controls.Add(Me.Btime)

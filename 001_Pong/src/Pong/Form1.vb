@@ -1,5 +1,5 @@
 Namespace Pong
-Public Class Form1
+Partial Public Class Form1
     Inherits System.Windows.Forms.Form
     Dim x As Integer
     Dim dir As Integer = 0
@@ -116,10 +116,6 @@ Public Class Form1
         shrink.Checked = True
         level = 1
         leveltxt.Text = "Level: " & level
-    End Sub
-
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-
     End Sub
 
     Private Sub shrink_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles shrink.CheckedChanged
