@@ -11,4 +11,11 @@ Public Class EN_Jug
     Public Property gPosAntY() As Integer
     Public Property gVelocidad() As Integer
 
+    Public Sub New(ancho As Integer, alto As Integer, posX As Integer, posY As Integer)
+        gAncho = ancho
+        gAlto = alto
+        gPosX = posX
+        gPosY = posY
+    End Sub
+
 End Class

@@ -12,4 +12,13 @@ Public Class EN_Pelota
     Public Property gVelocidadX() As Integer
     Public Property gVelocidadY() As Integer
 
+    Public Sub New(radio As Integer, posX As Integer, posY As Integer, velocidad As Integer)
+        gRadio = radio
+        gPosX = posX
+        gPosY = posY
+        gVelocidad = velocidad
+        gVelocidadX = velocidad
+        gVelocidadY = velocidad
+    End Sub
+
 End Class
