@@ -151,7 +151,7 @@ Partial Class frm_Pantalla
         'frm_Pantalla
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
-        Me.BackColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.BackColor = System.Drawing.Color.Black
         Me.ClientSize = New System.Drawing.Size(1242, 450)
         Me.Controls.Add(Me.lbl_Resultado)
         Me.Controls.Add(Me.Panel1)

@@ -166,6 +166,8 @@ Public Class frm_Pantalla
 
         'dibujamos con el color blanco la nueva posición de la pelota
         buffer.Graphics.FillEllipse(oPenPelota, Pelot.gPosX, Pelot.gPosY, Pelot.gRadio * 2, Pelot.gRadio * 2)
+        Pelot.gPosAntX = Pelot.gPosX 'almacenamos la posicion actual para cuando la borremos la próxima vez, saber exactamente donde.
+        Pelot.gPosAntY = Pelot.gPosY
     End Sub
 
     'COMPROBAR IMPACTOS ###############################################################################################################################################
