@@ -68,10 +68,20 @@ Public Class MatchTests
     <Fact>
     Sub GoalScoresForTheOtherPlayerAndTheBallRestartsFromTheCentre()
         Dim centre = Pelota.gPosX
+        Dim golShown = False
+        Dim watcher As New Threading.Thread(Sub()
+                                                While Not golShown AndAlso Not Pantalla.IsDisposed
+                                                    golShown = Pantalla.lbl_Gol.Visible
+                                                    Threading.Thread.Sleep(20)
+                                                End While
+                                            End Sub) With {.IsBackground = True}
         HoldUntil("Up", Function() Jug2.gPosY <= 34)
         PressKey(Pantalla, "x")
+        watcher.Start()
         Assert.True(Pump(Function() Score("Resultado1") = 1, 20))
         Assert.True(LongestStep.TotalSeconds >= 2.9)
+        Assert.True(golShown)
+        Assert.False(Pantalla.lbl_Gol.Visible)
         Assert.Equal("1-0", Pantalla.lbl_Resultado.Text)
         Assert.Equal(0, Score("Resultado2"))
         Assert.InRange(Pelota.gPosX, centre - 8, centre + 8)

@@ -59,7 +59,6 @@ Partial Class frm_Pantalla
         Me.Panel1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Panel1.Controls.Add(Me.lbl_Gol)
         Me.Panel1.Controls.Add(Me.lbl_Titulo4)
         Me.Panel1.Controls.Add(Me.lbl_Titulo3)
         Me.Panel1.Controls.Add(Me.lbl_Titulo2)
@@ -128,7 +127,7 @@ Partial Class frm_Pantalla
         Me.lbl_Gol.AutoSize = True
         Me.lbl_Gol.Font = New System.Drawing.Font("Impact", 27.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point)
         Me.lbl_Gol.ForeColor = System.Drawing.SystemColors.ButtonHighlight
-        Me.lbl_Gol.Location = New System.Drawing.Point(580, 196)
+        Me.lbl_Gol.Location = New System.Drawing.Point(580, 233)
         Me.lbl_Gol.Name = "lbl_Gol"
         Me.lbl_Gol.Size = New System.Drawing.Size(205, 45)
         Me.lbl_Gol.TabIndex = 7
@@ -153,6 +152,7 @@ Partial Class frm_Pantalla
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.Black
         Me.ClientSize = New System.Drawing.Size(1242, 450)
+        Me.Controls.Add(Me.lbl_Gol)
         Me.Controls.Add(Me.lbl_Resultado)
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.btn_Salir)

@@ -250,6 +250,7 @@ Public Class frm_Pantalla
         'Ponemos MENSAJE DE GOOOOOL
         Panel1.Visible = False
         lbl_Gol.Visible = True
+        Application.DoEvents()
     End Sub
 
     Private Sub Ocultar_Gol()
@@ -339,9 +340,10 @@ Public Class frm_Pantalla
             ElseIf (Resultado2 >= 5) Then
                 lbl_Resultado.Text = "HA GANADO EL JUGADOR 2"
             End If
-            ' Refresh paints the label now because the Sleep below blocks the message loop, and
-            ' the text would otherwise not show until the wait is over.
+            ' The Sleep below blocks the message loop, so the pending messages run once first
+            ' to paint the label; Refresh alone does not paint it under Mono.
             lbl_Resultado.Refresh()
+            Application.DoEvents()
 
             'esperamos 3 segundos
             System.Threading.Thread.Sleep(3000)
