@@ -39,4 +39,31 @@ Public Class ProgramTests
             screen.Timer1.Enabled = False
         End Using
     End Sub
+
+    <Fact>
+    Sub Form1PaddlesReturnTheBallAndMoveWithTheirKeysOnTheFormsThreadUntilClosed()
+        Dim threads = Function() IO.Directory.GetDirectories("/proc/self/task").Length
+        Dim before = threads()
+        Dim screen As New Pong.Form1()
+        screen.Show()
+        Pump(Function() False, 0.2)
+        ' WinForms' own check: a control changed from another thread than the form's throws.
+        Control.CheckForIllegalCrossThreadCalls = True
+        Try
+            ' Placed before the paddle it heads for, level with the paddle's middle: each paddle returns it.
+            For hit = 1 To 2
+                Dim spx As Integer = Field(screen, "spx")
+                Dim paddle = If(spx > 0, screen.PLAYER2, screen.PLAYER1)
+                screen.ball.Location = New Drawing.Point(If(spx > 0, paddle.Left - 20, paddle.Right + 10), paddle.Top + 30)
+                Assert.True(Pump(Function() Field(screen, "spx") = -spx, 5))
+            Next
+            Xdotool("mousemove 0 0 keydown w")
+            Assert.True(Pump(Function() screen.PLAYER1.Top < 80, 5))
+            Xdotool("keyup w")
+        Finally
+            Control.CheckForIllegalCrossThreadCalls = False
+        End Try
+        screen.Close()
+        Assert.True(Pump(Function() threads() <= before, 5))
+    End Sub
 End Class
