@@ -170,7 +170,7 @@ namespace Pong
 
         public void ResetPosition()
         {
-            SetPosition(new Vector2(GetPosition().X, yHeight / 2 - batRect.Height));
+            SetPosition(new Vector2(GetPosition().X, yHeight / 2 - batRect.Height / 2));
         }
 
         public virtual void Draw(SpriteBatch spriteBatch)

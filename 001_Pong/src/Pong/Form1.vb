@@ -111,9 +111,8 @@ Partial Public Class Form1
         shrink.Enabled = True
         paddle.Top = 37
         paddle.Height = 160
-        ' If the box was unchecked, this raises CheckedChanged, which also turns shrink mode back
-        ' on.
-        shrink.Checked = True
+        ' Sets the paddle of the mode the box is in, normal or shrink.
+        shrink_CheckedChanged(shrink, EventArgs.Empty)
         level = 1
         leveltxt.Text = "Level: " & level
     End Sub

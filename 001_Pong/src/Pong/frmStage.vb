@@ -136,8 +136,9 @@ Public Class frmStage
             y *= -1
         End If
         ' Checked before goal so a ball overlapping both a paddle face (149 / 740) and the goal
-        ' strip (147 / 746) bounces instead of scoring.
-        If collisionPaddle() Then
+        ' strip (147 / 746) bounces instead of scoring. It turns only while heading into the
+        ' paddle it touches, so a ball still inside it after turning moves on out.
+        If collisionPaddle() And (x > 0) = (picBall.Right >= picRightPaddle.Left) Then
             x *= -1
             y = y
             'change ball color depending on player

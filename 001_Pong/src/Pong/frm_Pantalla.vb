@@ -327,7 +327,9 @@ Public Class frm_Pantalla
 
             'dibujamos el buffer
             buffer.Render()
-            buffer.Render(Panel1.CreateGraphics)
+            Using GraficoPanel = Panel1.CreateGraphics
+                buffer.Render(GraficoPanel)
+            End Using
 
 
         Else
