@@ -16,7 +16,7 @@ static void set_key(unsigned char *table, const char *keymap, int virtual_key, K
         table[virtual_key] = 0x80;
 }
 
-long long GetKeyboardState(unsigned char *table)
+int GetKeyboardState(unsigned char *table)
 {
     char keymap[32];
     int i;

@@ -6,7 +6,7 @@ Public Class KeyBoardState
     ''' Buffer must hold 256 bytes, one per virtual key.
     ''' </summary>
     <DllImport("user32", CharSet:=CharSet.Ansi, SetLastError:=True, ExactSpelling:=True)>
-    Public Shared Function GetKeyboardState(ByVal pbKeyState As Byte()) As Long
+    Public Shared Function GetKeyboardState(ByVal pbKeyState As Byte()) As Integer
     End Function
 
     Public Function KeyState() As Boolean

@@ -4,7 +4,7 @@ Namespace PONG
 Public Class KeyBoardState
     <DllImport("user32", EntryPoint:="GetKeyboardState", ExactSpelling:=True,
     CharSet:=CharSet.Ansi, SetLastError:=True)>
-    Shared Function GetKeyboardState(pbKeyState As Byte()) As Long
+    Shared Function GetKeyboardState(pbKeyState As Byte()) As Integer
 
     End Function
     Private KeyCode As Integer
