@@ -47,7 +47,8 @@ Public Class ProgramTests
         Dim screen As New Pong.Form1()
         screen.Show()
         Pump(Function() False, 0.2)
-        ' WinForms' own check: a control changed from another thread than the form's throws.
+        ' WinForms' own check: a control changed from another thread than the form's throws. It is
+        ' switched on after the load, since Mono marks the form's thread only once Load is done.
         Control.CheckForIllegalCrossThreadCalls = True
         Try
             ' Placed before the paddle it heads for, level with the paddle's middle: each paddle returns it.
