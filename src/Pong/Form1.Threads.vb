@@ -1,6 +1,6 @@
 Imports System.Threading
 
-Namespace PONG
+Namespace Pong
 Partial Public Class Form1
     Sub KeyIS()
         Thread.Sleep(50)
