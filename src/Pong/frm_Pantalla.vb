@@ -360,10 +360,10 @@ Public Class frm_Pantalla
 
     Private Sub miTimerMirarTeclas_Tick(sender As Object, e As EventArgs) Handles miTimerMirarTeclas.Tick
         'Veremos si se ha pulsado alguna de las teclas relacionadas con los jugadores
-        Dim MirarQ As New KeyBoardState(81) 'codigo de la Q
-        Dim MirarA As New KeyBoardState(65)
-        Dim MirarO As New KeyBoardState(38)
-        Dim MirarL As New KeyBoardState(40)
+        Dim MirarQ As New KeyBoardState(Keys.Q) 'codigo de la Q
+        Dim MirarA As New KeyBoardState(Keys.A)
+        Dim MirarArriba As New KeyBoardState(Keys.Up)
+        Dim MirarAbajo As New KeyBoardState(Keys.Down)
 
         'según lo que haya ocurrido, evaluaremos una u otra
         If MirarQ.KeyState = True Then
@@ -374,11 +374,11 @@ Public Class frm_Pantalla
             Mover_Abajo_Jug1()
         End If
 
-        If MirarO.KeyState = True Then
+        If MirarArriba.KeyState = True Then
             Mover_Arriba_Jug2()
         End If
 
-        If MirarL.KeyState = True Then
+        If MirarAbajo.KeyState = True Then
             Mover_Abajo_Jug2()
         End If
 
