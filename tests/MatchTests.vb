@@ -1,4 +1,4 @@
-' Issue: a match plays in frm_Pantalla, the program's main form, opened as the program opens it.
+' A match plays in frm_Pantalla, the program's main form, opened as the program opens it.
 Public Class MatchTests
     Implements IDisposable
 

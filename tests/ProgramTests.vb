@@ -1,6 +1,6 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-' Issue: the program builds and starts; the other versions' screens in the build open and work.
+' The program builds and starts; the other versions' screens in the build open and work.
 Public Class ProgramTests
     <Fact>
     Sub ProgramShowsItsTitleAndKeepsRunning()
