@@ -97,8 +97,8 @@ Partial Public Class Form1
         Dim BallThread As New Thread(AddressOf Me.MoveBall) With {.IsBackground = True}
         BallThread.Start()
 
-        Dim KeyIS As New Thread(AddressOf Me.KeyIS) With {.IsBackground = True}
-        KeyIS.Start()
+        Dim KeyThread As New Thread(AddressOf Me.KeyIS) With {.IsBackground = True}
+        KeyThread.Start()
         Randomize()
         ' Int(Rnd() * 2 + 1) gives 1 or 2, so the serve goes right (2) or left (-2) with even
         ' odds.
